@@ -15,7 +15,7 @@ Public Class frmKodifi
         End Using
     End Sub
     Private Sub MakeKeyAndIV(ByVal password As String, ByVal salt() As Byte, ByVal key_size_bits As Integer, ByVal block_size_bits As Integer, ByRef key() As Byte, ByRef iv() As Byte)
-        Dim key_iv_generator As Rfc2898DeriveBytes = New Rfc2898DeriveBytes(txtKey.Text, salt, 1000)
+        Dim key_iv_generator As Rfc2898DeriveBytes = New Rfc2898DeriveBytes(password, salt, 1000)
         key = key_iv_generator.GetBytes(key_size_bits \ 8)
         iv = key_iv_generator.GetBytes(block_size_bits \ 8)
     End Sub
