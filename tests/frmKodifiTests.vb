@@ -1,0 +1,57 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class frmKodifiTests
+
+    <Fact>
+    Public Sub ShownWindowAsksForHelpKey()
+        Using form As New frmKodifi()
+            form.Show()
+            Assert.Equal("Press F1 for help", form.ToolStripStatusLabel1.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EncodeAndDecodeButtonsRoundTripTheString()
+        Using form As New frmKodifi()
+            form.Show()
+            form.txtKey.Text = "my pass phrase"
+            form.txt1.Text = "Hello, Kodifi"
+            form.btnEncode.PerformClick()
+            Assert.NotEqual("", form.txt2.Text)
+            Assert.NotEqual("Hello, Kodifi", form.txt2.Text)
+            form.txt1.Text = ""
+            form.btnDecode.PerformClick()
+            Assert.Equal("Hello, Kodifi", form.txt1.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DecryptStringRejectsTextThatIsNotBase64()
+        Using form As New frmKodifi()
+            Assert.Throws(Of FormatException)(Function() form.DecryptString("not Base64!"))
+        End Using
+    End Sub
+
+#Region "File encryption"
+
+    ' The key box keeps its own text: CryptFile works under the password it is handed.
+    <Fact>
+    Public Sub CryptFileRoundTripsUnderItsPassword()
+        Dim plain_bytes(5000) As Byte
+        Call New Random(7).NextBytes(plain_bytes)
+        Dim plain_file As String = Path.GetTempFileName()
+        Dim crypt_file As String = Path.GetTempFileName()
+        Dim back_file As String = Path.GetTempFileName()
+        File.WriteAllBytes(plain_file, plain_bytes)
+        Using form As New frmKodifi()
+            form.CryptFile("file password", plain_file, crypt_file, True)
+            Assert.NotEqual(plain_bytes, File.ReadAllBytes(crypt_file))
+            form.CryptFile("file password", crypt_file, back_file, False)
+            Assert.Equal(plain_bytes, File.ReadAllBytes(back_file))
+            form.CryptFile("another password", crypt_file, back_file, False)
+            Assert.NotEqual(plain_bytes, File.ReadAllBytes(back_file))
+        End Using
+    End Sub
+
+#End Region
+End Class
