@@ -66,6 +66,7 @@ Public Class frmKodifi
                 End While
             End Using
         Catch
+            Throw
         End Try
 
         ' Tell the crypto transform we are done. This ensures

@@ -34,7 +34,8 @@ Public Class frmKodifiTests
 
 #Region "File encryption"
 
-    ' The key box keeps its own text: CryptFile works under the password it is handed.
+    ' The key box keeps its own text: CryptFile works under the password it is handed,
+    ' and a wrong password is reported, not passed off as a decrypted file.
     <Fact>
     Public Sub CryptFileRoundTripsUnderItsPassword()
         Dim plain_bytes(5000) As Byte
@@ -48,8 +49,8 @@ Public Class frmKodifiTests
             Assert.NotEqual(plain_bytes, File.ReadAllBytes(crypt_file))
             form.CryptFile("file password", crypt_file, back_file, False)
             Assert.Equal(plain_bytes, File.ReadAllBytes(back_file))
-            form.CryptFile("another password", crypt_file, back_file, False)
-            Assert.NotEqual(plain_bytes, File.ReadAllBytes(back_file))
+            Assert.Throws(Of System.Security.Cryptography.CryptographicException)(
+                Sub() form.CryptFile("another password", crypt_file, back_file, False))
         End Using
     End Sub
 
