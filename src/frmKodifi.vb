@@ -151,7 +151,7 @@ Public Class frmKodifi
         Application.Exit()
     End Sub
 
-    Private Sub frmEncrypt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmKodifi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ToolStripStatusLabel1.Text = "Press F1 for help"
     End Sub
 
