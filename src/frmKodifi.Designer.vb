@@ -42,8 +42,8 @@ Partial Class frmKodifi
         Me.btnDecrypt = New System.Windows.Forms.Button()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.txt1 = New System.Windows.Forms.TextBox()
-        Me.txt2 = New System.Windows.Forms.TextBox()
+        Me.txtSource = New System.Windows.Forms.TextBox()
+        Me.txtTarget = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.btnEncode = New System.Windows.Forms.Button()
@@ -192,21 +192,21 @@ Partial Class frmKodifi
         Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(121, 17)
         Me.ToolStripStatusLabel1.Text = "ToolStripStatusLabel1"
         '
-        'txt1
+        'txtSource
         '
-        Me.txt1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.txt1.Location = New System.Drawing.Point(9, 218)
-        Me.txt1.Name = "txt1"
-        Me.txt1.Size = New System.Drawing.Size(407, 20)
-        Me.txt1.TabIndex = 10
+        Me.txtSource.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtSource.Location = New System.Drawing.Point(9, 218)
+        Me.txtSource.Name = "txtSource"
+        Me.txtSource.Size = New System.Drawing.Size(407, 20)
+        Me.txtSource.TabIndex = 10
         '
-        'txt2
+        'txtTarget
         '
-        Me.txt2.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.txt2.Location = New System.Drawing.Point(9, 277)
-        Me.txt2.Name = "txt2"
-        Me.txt2.Size = New System.Drawing.Size(407, 20)
-        Me.txt2.TabIndex = 11
+        Me.txtTarget.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.txtTarget.Location = New System.Drawing.Point(9, 277)
+        Me.txtTarget.Name = "txtTarget"
+        Me.txtTarget.Size = New System.Drawing.Size(407, 20)
+        Me.txtTarget.TabIndex = 11
         '
         'Label4
         '
@@ -263,8 +263,8 @@ Partial Class frmKodifi
         Me.ClientSize = New System.Drawing.Size(428, 327)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.txt2)
-        Me.Controls.Add(Me.txt1)
+        Me.Controls.Add(Me.txtTarget)
+        Me.Controls.Add(Me.txtSource)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.btnDecrypt)
         Me.Controls.Add(Me.btnEncrypt)
@@ -310,8 +310,8 @@ Partial Class frmKodifi
     Friend WithEvents mnuFileSave As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents txt1 As System.Windows.Forms.TextBox
-    Friend WithEvents txt2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSource As System.Windows.Forms.TextBox
+    Friend WithEvents txtTarget As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents btnEncode As System.Windows.Forms.Button

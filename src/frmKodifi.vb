@@ -216,7 +216,7 @@ Public Class frmKodifi
     Private Sub btnEncode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEncode.Click
         Try
             MyPassPhrase = txtKey.Text
-            txt2.Text = EncryptString(txt1.Text)
+            txtTarget.Text = EncryptString(txtSource.Text)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Encrypt error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -226,7 +226,7 @@ Public Class frmKodifi
     Private Sub btnDecode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDecode.Click
         Try
             MyPassPhrase = txtKey.Text
-            txt1.Text = DecryptString(txt2.Text)
+            txtSource.Text = DecryptString(txtTarget.Text)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Decrypt error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -15,13 +15,13 @@ Public Class frmKodifiTests
         Using form As New frmKodifi()
             form.Show()
             form.txtKey.Text = "my pass phrase"
-            form.txt1.Text = "Hello, Kodifi"
+            form.txtSource.Text = "Hello, Kodifi"
             form.btnEncode.PerformClick()
-            Assert.NotEqual("", form.txt2.Text)
-            Assert.NotEqual("Hello, Kodifi", form.txt2.Text)
-            form.txt1.Text = ""
+            Assert.NotEqual("", form.txtTarget.Text)
+            Assert.NotEqual("Hello, Kodifi", form.txtTarget.Text)
+            form.txtSource.Text = ""
             form.btnDecode.PerformClick()
-            Assert.Equal("Hello, Kodifi", form.txt1.Text)
+            Assert.Equal("Hello, Kodifi", form.txtSource.Text)
         End Using
     End Sub
 
