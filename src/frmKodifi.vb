@@ -102,15 +102,15 @@ Public Class frmKodifi
         ' encrypt the raw text into bytes (binary values)
         Dim Encryptor As ICryptoTransform = SymmetricKey.CreateEncryptor(KeyBytes, InitVectorBytes)
         Dim MemStream As New MemoryStream
-        Dim CryptStream = New CryptoStream(MemStream, Encryptor, CryptoStreamMode.Write)
-        CryptStream.Write(RawTextBytes, 0, RawTextBytes.Length)
-        CryptStream.FlushFinalBlock()
+        Dim EncryptingStream = New CryptoStream(MemStream, Encryptor, CryptoStreamMode.Write)
+        EncryptingStream.Write(RawTextBytes, 0, RawTextBytes.Length)
+        EncryptingStream.FlushFinalBlock()
 
         ' convert encrypted bytes into Base64 (ensuring text not messed up by namespace conversion
         Dim CipherTextBytes As Byte() = MemStream.ToArray
         ' IO operations
         MemStream.Close()
-        CryptStream.Close()
+        EncryptingStream.Close()
         ' convert encrypted bytes into Base64 and return 
         Return System.Convert.ToBase64String(CipherTextBytes)
 
@@ -136,11 +136,11 @@ Public Class frmKodifi
         Dim Decryptor As ICryptoTransform = SymmetricKey.CreateDecryptor(KeyBytes, InitVectorBytes)
 
         Dim MemStream = New MemoryStream(EncryptedTextBytes)
-        Dim CryptoStream = New CryptoStream(MemStream, Decryptor, CryptoStreamMode.Read)
+        Dim DecryptingStream = New CryptoStream(MemStream, Decryptor, CryptoStreamMode.Read)
         Dim PlainTextBytes() As Byte = New Byte(EncryptedTextBytes.Length - 1) {}
-        Dim DecryptedByteCount = CryptoStream.Read(PlainTextBytes, 0, PlainTextBytes.Length)
+        Dim DecryptedByteCount = DecryptingStream.Read(PlainTextBytes, 0, PlainTextBytes.Length)
         MemStream.Close()
-        CryptoStream.Close()
+        DecryptingStream.Close()
         ' convert decrypted bytes directly into string
         Return System.Text.Encoding.UTF8.GetString(PlainTextBytes, 0, DecryptedByteCount)
 
